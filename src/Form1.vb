@@ -334,6 +334,13 @@ Public Class Form1
 
         If txtTransferAmountToEnsureInterestFreeBalance.Text > 0 Then
 
+            ' From counts as step 2 does, position plus one; To entries read "Id***AccountNumber".
+            With m_oCbaMobileServices
+                txtInitTransferRs.Text = .Transfer(cmbFromAccounts.SelectedIndex + 1, _
+                                                   Split(cmbToAccounts.Text, "***")(0), _
+                                                   txtTransferAmountToEnsureInterestFreeBalance.Text)
+                lblResponseTime.Text = .ResponseTime
+            End With
 
         End If
 
