@@ -182,14 +182,15 @@ Public Class Form1
                 ' write XML file
                 sXmlFilePathName = oMobService.BaseFilePath & "XML\" & sFilename & ".xml"
                 My.Computer.FileSystem.WriteAllText(sXmlFilePathName, _
-                    .ConvertJsonDataToXml(.GetRequestFromFile("json\" & sFilename)), _
+                    .ConvertJsonDataToXml(.GetRequestFromFile("Json\" & sFilename)), _
                     False)
 
                 ' generate xsd
                 sXsdFilePathName = oMobService.BaseFilePath & "XSD\" & sFilename & ".xsd"
 
-                ' Arguments are not quoted, so BaseFilePath must contain no spaces.
-                proc = Process.Start(sJsonXsdPath & "xsd.exe", sXmlFilePathName & " /outputdir:" & oMobService.BaseFilePath & "XSD\")
+                ' Arguments are not quoted, so BaseFilePath must contain no spaces. Mono reads a
+                ' backslash in them as an escape, so they go with slashes.
+                proc = Process.Start(sJsonXsdPath & "xsd.exe", Replace(sXmlFilePathName & " /outputdir:" & oMobService.BaseFilePath & "XSD\", "\", "/"))
 
                 ' xsd2code reads the .xsd that xsd.exe writes, named after the .xml input, so this
                 ' wait must finish first.
@@ -204,12 +205,12 @@ Public Class Form1
                                     oMobService.BaseFilePath & "Code\" & GetCodeFileNameFromFileName(sFilename)
                 sXsdStringList.CopyTo(sXsdArgumentList, 0)
 
-                proc = Process.Start(sXsd2CodePath & "xsd2code.exe", sXsdFilePathName & _
+                proc = Process.Start(sXsd2CodePath & "xsd2code.exe", Replace(sXsdFilePathName & _
                                                                     " " & _
                                                                     GetNamespaceFromFileName(sFilename) & _
                                                                     " " & _
                                                                     oMobService.BaseFilePath & "Code\" & GetCodeFileNameFromFileName(sFilename) & _
-                                                                    " vb")
+                                                                    " vb", "\", "/"))
 
                 proc.WaitForExit()
 
@@ -344,6 +345,22 @@ Public Class Form1
 
         End If
 
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        Dim oOpenFileDialog As New OpenFileDialog
+
+        oOpenFileDialog.InitialDirectory = m_oCbaMobileServices.BaseFilePath & "Json"
+
+        If oOpenFileDialog.ShowDialog() = DialogResult.OK Then
+            TextBox3.Text = My.Computer.FileSystem.ReadAllText(oOpenFileDialog.FileName)
+        End If
+
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        TextBox4.Text = m_oCbaMobileServices.ConvertJsonDataToXml(TextBox3.Text)
     End Sub
 
     Private Sub btnTestInitTransferResponse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestInitTransferResponse.Click
