@@ -21,7 +21,7 @@ Namespace Global.CbaMobileServices
         ''' </summary>
         Public ReadOnly Property BaseFilePath() As String
             Get
-                Return AppDomain.CurrentDomain.BaseDirectory & "Data\"
+                Return IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data\")
             End Get
         End Property
 

@@ -6,7 +6,7 @@
 # Windows SDK's, and stubs/xsd2code for ESB's xsd2code.exe. Needs root.
 set -e
 cd "$(dirname "$0")"
-if ! command -v mono > /dev/null || ! command -v xvfb-run > /dev/null; then
+if ! dpkg -s mono-complete xvfb xauth > /dev/null 2>&1; then
     apt-get update -q
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q mono-complete xvfb xauth
 fi
