@@ -8,8 +8,8 @@ Public Class Form1
 
     Private m_oCbaMobileServices As New CbaMobileServices.CbaMobileServices()
     ''' <summary>
-    ''' Running total of the debits CumulateAmount adds. It keeps its value between presses of step
-    ''' 5.
+    ''' Running total of the debits CumulateAmount adds. CalculateInterestFreeBalances sets it to 0
+    ''' before each count.
     ''' </summary>
     Private m_dAmt As Decimal
     Private Sub btnSendLoginRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendLoginRequest.Click
@@ -86,6 +86,7 @@ Public Class Form1
         ' cut-off is midnight on 1 March, and a transaction stamped exactly then is left out.
         s = New TimeSpan(30, 0, 0, 0)
 
+        m_dAmt = 0
         For Each oTran In oMob.Transactions
             If oTran.EffectiveDate > Today - s Then
                 CumulateAmount(oTran.Amount)

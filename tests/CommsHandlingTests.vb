@@ -94,12 +94,17 @@ Public Class CommsHandlingTests
 
     ''' <summary>
     ''' Of the card's debits only $12.50 (1 day ago) and $40.00 (29 days ago) count: the $100.00CR
-    ''' credit does not, nor $25.00 at midnight 30 days ago, nor $522.50 45 days ago.
+    ''' credit does not, nor $25.00 at midnight 30 days ago, nor $522.50 45 days ago. A second
+    ''' press counts them afresh.
     ''' </summary>
     <Fact>
     Public Sub Step5AddsDebitsOfTheLast30Days()
 
         ShowCardHistory()
+        m_oForm.btnGetInterestFreeBalance.PerformClick()
+
+        Assert.Equal(52.5D, CDec(m_oForm.txtInterestFreeBalance.Text))
+
         m_oForm.btnGetInterestFreeBalance.PerformClick()
 
         Assert.Equal(52.5D, CDec(m_oForm.txtInterestFreeBalance.Text))
