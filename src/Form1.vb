@@ -40,7 +40,8 @@ Public Class Form1
 
         Dim sBalXPath As String
         Dim sIdXPath As String
-        Dim sAccountNumber As String = "1234 5678 9012 3456"
+        ' The account picked in the list of step 2, counted as step 2 counts it.
+        Dim iAccountIndex As Integer = cmbAccounts.SelectedIndex + 1
 
         Dim oXmlDocument As System.Xml.XmlDocument
         Dim oBalXmlNode As System.Xml.XmlNode
@@ -49,9 +50,8 @@ Public Class Form1
         Dim sBal As String
         Dim sId As String
 
-        ' The number sits inside double quotes, so it must not contain one itself.
-        sBalXPath = String.Concat("/root/AccountGroups/ListAccount[AccountNumber=", Chr(34), sAccountNumber, Chr(34), "]/Balance")
-        sIdXPath = String.Concat("/root/AccountGroups/ListAccount[AccountNumber=", Chr(34), sAccountNumber, Chr(34), "]/Id")
+        sBalXPath = String.Concat("/root/AccountGroups/ListAccount[", iAccountIndex, "]/Balance")
+        sIdXPath = String.Concat("/root/AccountGroups/ListAccount[", iAccountIndex, "]/Id")
 
         oXmlDocument = New Xml.XmlDocument
         oXmlDocument.LoadXml(m_oCbaMobileServices.AccountPortfolio)
@@ -59,8 +59,7 @@ Public Class Form1
         oBalXmlNode = oXmlDocument.SelectSingleNode(sBalXPath)
         oIdXmlNode = oXmlDocument.SelectSingleNode(sIdXPath)
 
-        ' SelectSingleNode gives Nothing when no ListAccount has this exact number, spaces
-        ' included, and InnerText then throws.
+        ' SelectSingleNode gives Nothing when no account is picked, and InnerText then throws.
         sBal = oBalXmlNode.InnerText
         sId = oIdXmlNode.InnerText
 

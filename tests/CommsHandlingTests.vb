@@ -82,13 +82,19 @@ Public Class CommsHandlingTests
     End Sub
 
     <Fact>
-    Public Sub Step4ShowsCardBalanceAndId()
+    Public Sub Step4ShowsBalanceAndIdOfPickedAccount()
 
-        Login("demo123")
+        ShowCardHistory()
         m_oForm.btnGetNonInterestFreeBalance.PerformClick()
 
         Assert.Equal("$500.00DR", m_oForm.txtCurrentBalance.Text)
         Assert.Equal("1002", m_oForm.txtAccountId.Text)
+
+        m_oForm.cmbAccounts.SelectedIndex = 0
+        m_oForm.btnGetNonInterestFreeBalance.PerformClick()
+
+        Assert.Equal("$1520.00CR", m_oForm.txtCurrentBalance.Text)
+        Assert.Equal("1001", m_oForm.txtAccountId.Text)
 
     End Sub
 
