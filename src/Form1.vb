@@ -195,6 +195,7 @@ Public Class Form1
                 ' xsd2code reads the .xsd that xsd.exe writes, named after the .xml input, so this
                 ' wait must finish first.
                 proc.WaitForExit()
+                proc.Dispose()
 
                 ' generate vb
                 sXsdStringList(0) = sXsd2CodePath & "xsd2code.exe " & _
@@ -213,6 +214,7 @@ Public Class Form1
                                                                     " vb", "\", "/"))
 
                 proc.WaitForExit()
+                proc.Dispose()
 
                 sCodeFilePathName = oMobService.BaseFilePath & "Code\" & sFilename & ".vb"
 
