@@ -36,7 +36,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetNonInterestFreeBalance.Click
+    Private Sub btnGetNonInterestFreeBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetNonInterestFreeBalance.Click
 
         Dim sBalXPath As String
         Dim sIdXPath As String
