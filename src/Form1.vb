@@ -76,18 +76,18 @@ Public Class Form1
 
         Dim oXMLUtil As New ESB.Core.XMLSchemaClasses.XMLUtil()
         Dim oMob As New FOLMobileClient.XmlSchemaClasses.CbaMobile.TransactionHistoryRs.version_1_0_0_0.root
-        Dim s As TimeSpan
+        Dim oInterestFreePeriod As TimeSpan
 
         ' Reads the history shown in TextBox2, so step 2 must have run first.
         oMob = oXMLUtil.DeSerialize(TextBox2.Text, GetType(FOLMobileClient.XmlSchemaClasses.CbaMobile.TransactionHistoryRs.version_1_0_0_0.root))
 
         ' Only transactions dated strictly after today minus 30 days count. On 31 March the
         ' cut-off is midnight on 1 March, and a transaction stamped exactly then is left out.
-        s = New TimeSpan(30, 0, 0, 0)
+        oInterestFreePeriod = New TimeSpan(30, 0, 0, 0)
 
         m_dAmt = 0
         For Each oTran In oMob.Transactions
-            If oTran.EffectiveDate > Today - s Then
+            If oTran.EffectiveDate > Today - oInterestFreePeriod Then
                 CumulateAmount(oTran.Amount)
             End If
         Next
