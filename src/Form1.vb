@@ -75,7 +75,7 @@ Public Class Form1
     Public Function CalculateInterestFreeBalances(ByVal sXml As String) As String
 
         Dim oXMLUtil As New ESB.Core.XMLSchemaClasses.XMLUtil()
-        Dim oMob As New FOLMobileClient.XmlSchemaClasses.CbaMobile.TransactionHistoryRs.version_1_0_0_0.root
+        Dim oMob As FOLMobileClient.XmlSchemaClasses.CbaMobile.TransactionHistoryRs.version_1_0_0_0.root
         Dim oInterestFreePeriod As TimeSpan
 
         ' Reads the history shown in TextBox2, so step 2 must have run first.
@@ -170,7 +170,7 @@ Public Class Form1
 
         For Each sFileNameAndPath As String In My.Computer.FileSystem.GetFiles(oMobService.BaseFilePath & "Json")
 
-            Dim proc As New Process
+            Dim proc As Process
             Dim sFilename As String
             Dim sXmlFilePathName As String
             Dim sXsdFilePathName As String
